@@ -30,10 +30,7 @@ Namespace Global.C1.Win.C1TrueDBGrid
             End Set
         End Property
 
-        Public Shadows Property DataSource As Object
-            Get
-                Return table
-            End Get
+        Public Shadows WriteOnly Property DataSource As Object
             Set(value As Object)
                 table = value
                 MyBase.DataSource = table

@@ -16,7 +16,7 @@ Public Class Form1
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         OpenFileDialog1.InitialDirectory = "C:temp"
         OpenFileDialog1.Filter = "Excel File (*.xlsx)|*.xlsx"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         TextBox2.Text = OpenFileDialog1.FileName.ToString
 
@@ -34,7 +34,7 @@ Public Class Form1
 
                 'Copy with overwrite enabled
                 System.IO.File.Copy(TextBox2.Text, File1Path, True)
-                If System.IO.File.Exists(File2Path) Then
+                If System.IO.File.Exists(File2Path) AndAlso String.Compare(File1Path, File2Path, True) <> 0 Then
 
                     ' RenameFile fails if the target name already exists, so the previous
                     ' Data.xlsx must be removed first.
@@ -44,24 +44,22 @@ Public Class Form1
                 End If
                 ' Work copies always carry the fixed name Data.xlsx, because the loading code
                 ' opens that name and not the user's file name.
-                My.Computer.FileSystem.RenameFile(File1Path, "Data.xlsx")
-                makeDataTableFromSheetNameUpload()
-                loadgrid()
+                If String.Compare(File1Path, File2Path, True) <> 0 Then My.Computer.FileSystem.RenameFile(File1Path, "Data.xlsx")
+                If makeDataTableFromSheetNameUpload() IsNot Nothing Then loadgrid()
             End If
         Else
 
             'Copy with overwrite is disabled (default)
             IO.File.Copy(TextBox2.Text, File1Path)
-            If System.IO.File.Exists(File2Path) Then
+            If System.IO.File.Exists(File2Path) AndAlso String.Compare(File1Path, File2Path, True) <> 0 Then
 
                 My.Computer.FileSystem.DeleteFile(File2Path)
 
             Else
 
             End If
-            My.Computer.FileSystem.RenameFile(File1Path, "Data.xlsx")
-            makeDataTableFromSheetNameUpload()
-            loadgrid()
+            If String.Compare(File1Path, File2Path, True) <> 0 Then My.Computer.FileSystem.RenameFile(File1Path, "Data.xlsx")
+            If makeDataTableFromSheetNameUpload() IsNot Nothing Then loadgrid()
         End If
         ' Row heights are fitted after the new data is bound so wrapped text shows in full.
         For i = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
@@ -73,7 +71,7 @@ Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         OpenFileDialog1.InitialDirectory = "C:temp"
         OpenFileDialog1.Filter = "Excel File (*.xlsx)|*.xlsx"
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         TextBox3.Text = OpenFileDialog1.FileName.ToString
 
@@ -93,7 +91,7 @@ Public Class Form1
 
                 'Copy with overwrite enabled
                 System.IO.File.Copy(TextBox3.Text, File1Path, True)
-                If System.IO.File.Exists(File2Path) Then
+                If System.IO.File.Exists(File2Path) AndAlso String.Compare(File1Path, File2Path, True) <> 0 Then
 
                     ' RenameFile fails if DataA.xlsx already exists, so it is removed first.
                     My.Computer.FileSystem.DeleteFile(File2Path)
@@ -103,38 +101,39 @@ Public Class Form1
                 End If
 
 
-                My.Computer.FileSystem.RenameFile(File1Path, "DataA.xlsx")
-                makeDataTableFromSheetNameUploadA()
-                loadgridA()
+                If String.Compare(File1Path, File2Path, True) <> 0 Then My.Computer.FileSystem.RenameFile(File1Path, "DataA.xlsx")
+                If makeDataTableFromSheetNameUploadA() IsNot Nothing Then loadgridA()
+            Else
+                Exit Sub
             End If
         Else
 
             'Copy with overwrite is disabled (default)
             IO.File.Copy(TextBox3.Text, File1Path)
-            If System.IO.File.Exists(File2Path) Then
+            If System.IO.File.Exists(File2Path) AndAlso String.Compare(File1Path, File2Path, True) <> 0 Then
 
                 My.Computer.FileSystem.DeleteFile(File2Path)
 
             Else
 
             End If
-            My.Computer.FileSystem.RenameFile(File1Path, "DataA.xlsx")
-            makeDataTableFromSheetNameUploadA()
-            loadgridA()
-            ' Offers only the columns whose names exist in both grids; Exit For stops at the first
-            ' hit so a Nation A column is added once per pass.
-            For i = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
-                For j = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
-                    If C1TrueDBGrid1.Splits(0).DisplayColumns(i).Name = C1TrueDBGrid2.Splits(0).DisplayColumns(j).Name Then
-                        C1MultiSelect1.Items.Add(C1TrueDBGrid1.Splits(0).DisplayColumns(i).Name)
-
-                        Exit For
-                    End If
-                Next j
-
-            Next i
-            C1MultiSelect1.TagWrap = True
+            If String.Compare(File1Path, File2Path, True) <> 0 Then My.Computer.FileSystem.RenameFile(File1Path, "DataA.xlsx")
+            If makeDataTableFromSheetNameUploadA() IsNot Nothing Then loadgridA()
         End If
+        ' Offers only the columns whose names exist in both grids; Exit For stops at the first
+        ' hit so a Nation A column is added once.
+        C1MultiSelect1.Items.Clear()
+        For i = 0 To C1TrueDBGrid1.Splits(0).DisplayColumns.Count - 1
+            For j = 0 To C1TrueDBGrid2.Splits(0).DisplayColumns.Count - 1
+                If C1TrueDBGrid1.Splits(0).DisplayColumns(i).Name = C1TrueDBGrid2.Splits(0).DisplayColumns(j).Name Then
+                    C1MultiSelect1.Items.Add(C1TrueDBGrid1.Splits(0).DisplayColumns(i).Name)
+
+                    Exit For
+                End If
+            Next j
+
+        Next i
+        C1MultiSelect1.TagWrap = True
     End Sub
     Private Function makeDataTableFromSheetNameUpload() As DataSet
         Try
@@ -151,7 +150,6 @@ Public Class Form1
             adap = New OleDbDataAdapter("select * from [" & sheetname & "]", conn)
             adap.Fill(dt)
             ds.Tables.Add(dt)
-            conn.Close()
             ''''xml created from data extracted from Excel sheet.
             ds.Tables(0).WriteXml(Application.StartupPath & "\Data.xml")
             Return ds
@@ -160,6 +158,8 @@ Public Class Form1
             ' rely on the result.
             MsgBox(Err.Description)
             Exit Function
+        Finally
+            conn?.Close()
         End Try
     End Function
     Private Function makeDataTableFromSheetNameUploadA() As DataSet
@@ -173,13 +173,14 @@ Public Class Form1
             adap = New OleDbDataAdapter("select * from [" & sheetname & "]", conn)
             adap.Fill(dt)
             ds.Tables.Add(dt)
-            conn.Close()
             ''''xml created from data extracted from Excel sheet.
             ds.Tables(0).WriteXml(Application.StartupPath & "\DataA.xml")
             Return ds
         Catch ex As Exception
             MsgBox(Err.Description)
             Exit Function
+        Finally
+            conn?.Close()
         End Try
     End Function
 
@@ -265,12 +266,13 @@ Public Class Form1
 
         If (C1MultiSelect1.SelectedItems.Count > 0) Then
 
-            For j = 0 To C1TrueDBGrid1.Splits(0).Rows.Count - 1
+            For j = 0 To Math.Min(C1TrueDBGrid1.Splits(0).Rows.Count, C1TrueDBGrid2.Splits(0).Rows.Count) - 1
 
                 For i = 0 To C1MultiSelect1.SelectedItems.Count - 1
                     Match1(i) = False
                     ' Row j of Nation A is compared only with row j of Nation B, so matching is by
-                    ' row position and both sheets need their rows in the same order.
+                    ' row position and both sheets need their rows in the same order; rows past the end
+                    ' of the shorter sheet have no counterpart and are not compared.
                     If (C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j).ToString) Then
                         Match1(i) = True
                     End If
@@ -347,7 +349,7 @@ Public Class Form1
 
         If (C1MultiSelect1.SelectedItems.Count > 0) Then
 
-            For j = 0 To C1TrueDBGrid2.Splits(0).Rows.Count - 1
+            For j = 0 To Math.Min(C1TrueDBGrid1.Splits(0).Rows.Count, C1TrueDBGrid2.Splits(0).Rows.Count) - 1
 
                 For i = 0 To C1MultiSelect1.SelectedItems.Count - 1
                     Match1(i) = False
@@ -430,33 +432,33 @@ Public Class Form1
                 Dim grid As New C1TrueDBGrid
                 Dim test As DataRow
                 test = dt.NewRow()
-                Dim response As Boolean = False
+                Dim response As Boolean = True
                 For Ind As Integer = 0 To (C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1)
 
                     ' Builds a row in the result table's layout from a Nation B row so it can be
                     ' compared cell by cell before being appended.
                     test(Ind) = C1TrueDBGrid4.Splits(0).DisplayColumns(Ind).DataColumn.CellText(i)
                 Next
+                ' Appended only when it differs from every Nation A result row.
                 For k = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
-
+                    response = False
 
                     For w = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
 
 
-                        If (test(w) <> C1TrueDBGrid3.Splits(0).DisplayColumns(w).DataColumn.CellText(i)) Then
+                        If (test(w) <> C1TrueDBGrid3.Splits(0).DisplayColumns(w).DataColumn.CellText(k)) Then
                             response = True
                             Exit For
                         End If
 
 
                     Next
-                    If response Then
-                        dt.Rows.Add(test)
-                        response = False
+                    If Not response Then
                         Exit For
 
                     End If
                 Next
+                If response Then dt.Rows.Add(test)
             Next
 
             C1TrueDBGrid5.DataSource = dt

@@ -18,7 +18,7 @@ Public Class Form1
         OpenFileDialog1.Filter = "Excel File (*.xlsx)|*.xlsx"
         If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
-        TextBox2.Text = OpenFileDialog1.FileName.ToString
+        TextBox2.Text = OpenFileDialog1.FileName
 
         ' Upload becomes available only after Browse has filled the path box.
         Button3.Enabled = True
@@ -27,7 +27,7 @@ Public Class Form1
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim File1Path = Path.Combine(Application.StartupPath, Path.GetFileName(TextBox2.Text))
-        Dim File2Path = Path.Combine(Application.StartupPath, Path.GetFileName("Data.xlsx"))
+        Dim File2Path = Path.Combine(Application.StartupPath, "Data.xlsx")
         If IO.File.Exists(File1Path) Then
             ' Answering No leaves both the copy and the grid as they were.
             If MessageBox.Show("Destination already exists!" + vbCrLf + vbCrLf + "File: " + File1Path, "Replace File?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -73,7 +73,7 @@ Public Class Form1
         OpenFileDialog1.Filter = "Excel File (*.xlsx)|*.xlsx"
         If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
-        TextBox3.Text = OpenFileDialog1.FileName.ToString
+        TextBox3.Text = OpenFileDialog1.FileName
 
         Button6.Enabled = True
 
@@ -85,7 +85,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Dim File1Path = Path.Combine(Application.StartupPath, Path.GetFileName(TextBox3.Text))
-        Dim File2Path = Path.Combine(Application.StartupPath, Path.GetFileName("DataA.xlsx"))
+        Dim File2Path = Path.Combine(Application.StartupPath, "DataA.xlsx")
         If IO.File.Exists(File1Path) Then
             If MessageBox.Show("Destination already exists!" + vbCrLf + vbCrLf + "File: " + File1Path, "Replace File?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
@@ -273,7 +273,7 @@ Public Class Form1
                     ' Row j of Nation A is compared only with row j of Nation B, so matching is by
                     ' row position and both sheets need their rows in the same order; rows past the end
                     ' of the shorter sheet have no counterpart and are not compared.
-                    If (C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j).ToString) Then
+                    If (C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j) = C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j)) Then
                         Match1(i) = True
                     End If
                 Next
@@ -353,7 +353,7 @@ Public Class Form1
 
                 For i = 0 To C1MultiSelect1.SelectedItems.Count - 1
                     Match1(i) = False
-                    If (C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j).ToString) Then
+                    If (C1TrueDBGrid2.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j) = C1TrueDBGrid1.Columns(C1MultiSelect1.SelectedItems(i).Value.ToString).CellText(j)) Then
                         Match1(i) = True
                     End If
                 Next
@@ -413,7 +413,7 @@ Public Class Form1
                 dc.Caption = dc.ColumnName
                 ' Every result column takes the type of the first Nation B column, so all cells
                 ' must convert to that one type.
-                dc.DataType = CType(C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType, Type)
+                dc.DataType = C1TrueDBGrid2.Splits(0).DisplayColumns(0).DataColumn.DataType
                 dt.Columns.Add(dc)
             Next
 

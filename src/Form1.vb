@@ -262,7 +262,6 @@ Public Class Form1
         Dim Match1(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
 
         C1TrueDBGrid4.Rows.Clear()
-        Dim Match2(C1MultiSelect1.SelectedItems.Count - 1) As Boolean
 
         If (C1MultiSelect1.SelectedItems.Count > 0) Then
 
@@ -429,7 +428,6 @@ Public Class Form1
             Next
 
             For i = 0 To C1TrueDBGrid4.Splits(0).Rows.Count - 1
-                Dim grid As New C1TrueDBGrid
                 Dim test As DataRow
                 test = dt.NewRow()
                 Dim response As Boolean = True

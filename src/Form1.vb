@@ -202,19 +202,19 @@ Public Class Form1
     Private Sub loadgrid()
 
 
-        Dim xmlPath As XDocument
-        xmlPath = XDocument.Load(Application.StartupPath & "\Data.xml")
+        Dim xmlDoc As XDocument
+        xmlDoc = XDocument.Load(Application.StartupPath & "\Data.xml")
 
         ' NSN elements are the cells of a column named NSN in the XML written from the sheet; a
         ' sheet without that column is loaded unformatted.
-        Dim Descends = xmlPath.Descendants("NSN")
+        Dim Descends = xmlDoc.Descendants("NSN")
         Dim list = (From nsc As XElement In Descends).ToList()
 
         ' Regroups each 13-digit run in an NSN element as 4-2-3-4, e.g. 1234567890123 becomes
         ' 1234-56-789-0123. Values already holding dashes do not match and stay unchanged.
         list.ForEach(Sub(nsc) nsc.Value = Regex.Replace(nsc.Value, "(\d{4})(\d{2})(\d{3})(\d{4})", "$1-$2-$3-$4"))
         ' Saved back so the dashed numbers are what the grid reads next.
-        xmlPath.Save(Application.StartupPath & "\Data.xml")
+        xmlDoc.Save(Application.StartupPath & "\Data.xml")
 
         Dim sourcePath As String
         Dim ds As New DataSet
@@ -231,15 +231,15 @@ Public Class Form1
     Private Sub loadgridA()
 
 
-        Dim xmlPath As XDocument
-        xmlPath = XDocument.Load(Application.StartupPath & "\DataA.xml")
+        Dim xmlDoc As XDocument
+        xmlDoc = XDocument.Load(Application.StartupPath & "\DataA.xml")
 
-        Dim Descends = xmlPath.Descendants("NSN")
+        Dim Descends = xmlDoc.Descendants("NSN")
         Dim list = (From nsc As XElement In Descends).ToList()
 
         ' Same 4-2-3-4 regrouping as for Nation A, e.g. 1234567890123 becomes 1234-56-789-0123.
         list.ForEach(Sub(nsc) nsc.Value = Regex.Replace(nsc.Value, "(\d{4})(\d{2})(\d{3})(\d{4})", "$1-$2-$3-$4"))
-        xmlPath.Save(Application.StartupPath & "\DataA.xml")
+        xmlDoc.Save(Application.StartupPath & "\DataA.xml")
 
         Dim sourcePath As String
         Dim ds As New DataSet
@@ -428,35 +428,35 @@ Public Class Form1
             Next
 
             For i = 0 To C1TrueDBGrid4.Splits(0).Rows.Count - 1
-                Dim test As DataRow
-                test = dt.NewRow()
-                Dim response As Boolean = True
+                Dim candidate As DataRow
+                candidate = dt.NewRow()
+                Dim differs As Boolean = True
                 For Ind As Integer = 0 To (C1TrueDBGrid4.Splits(0).DisplayColumns.Count - 1)
 
                     ' Builds a row in the result table's layout from a Nation B row so it can be
                     ' compared cell by cell before being appended.
-                    test(Ind) = C1TrueDBGrid4.Splits(0).DisplayColumns(Ind).DataColumn.CellText(i)
+                    candidate(Ind) = C1TrueDBGrid4.Splits(0).DisplayColumns(Ind).DataColumn.CellText(i)
                 Next
                 ' Appended only when it differs from every Nation A result row.
                 For k = 0 To C1TrueDBGrid3.Splits(0).Rows.Count - 1
-                    response = False
+                    differs = False
 
                     For w = 0 To C1TrueDBGrid3.Splits(0).DisplayColumns.Count - 1
 
 
-                        If (test(w) <> C1TrueDBGrid3.Splits(0).DisplayColumns(w).DataColumn.CellText(k)) Then
-                            response = True
+                        If (candidate(w) <> C1TrueDBGrid3.Splits(0).DisplayColumns(w).DataColumn.CellText(k)) Then
+                            differs = True
                             Exit For
                         End If
 
 
                     Next
-                    If Not response Then
+                    If Not differs Then
                         Exit For
 
                     End If
                 Next
-                If response Then dt.Rows.Add(test)
+                If differs Then dt.Rows.Add(candidate)
             Next
 
             C1TrueDBGrid5.DataSource = dt
